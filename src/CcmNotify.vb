@@ -67,6 +67,9 @@ Public Class CcmNotify
         ' Close notifiation pipe
         CloseNotifyPipe()
 
+        ' Remove the tray icon
+        CcmNotifyIcon.Visible = False
+
     End Sub
 
     Private Sub CloseNotifyPipe()
@@ -572,9 +575,10 @@ Public Class CcmNotify
         ' Update display
         If mdwStatus <> dwSavedStatus Then
 
-            ' Labels may be skipped when the notification bit is clear, but balloons below are
-            ' still checked on every change.
-            UpdateStatusDisplay(False)
+            ' Labels may be skipped when the notification bit is clear, unless the service has
+            ' gone, since that bit then holds its last read value. Balloons below are still
+            ' checked on every change.
+            UpdateStatusDisplay(Not ServicePresent())
 
             ' Update notify tooltip balloon if data has changed
             ShowNotifyBalloonMessage()
