@@ -27,6 +27,7 @@ Public Class CcmNotifyTests
 
     End Sub
 
+    ' Starts the stand-in in the given state and waits until the form reaches it
     Private Sub StartService(ByVal sState As String)
 
         ' Run the stand-in with mono, its standard input kept for state lines
@@ -34,6 +35,9 @@ Public Class CcmNotifyTests
         startInfo.UseShellExecute = False
         startInfo.RedirectStandardInput = True
         mService = Process.Start(startInfo)
+
+        ' Wait until the form shows the service running
+        Assert.True(PumpUntil(Function() LabelTexts()(0) = "Service Running"))
 
     End Sub
 
@@ -101,7 +105,6 @@ Public Class CcmNotifyTests
     Public Sub StatusPanelFollowsTheLabelChain()
 
         StartService("usb power ccm open io")
-        Assert.True(PumpUntil(Function() LabelTexts()(0) = "Service Running"))
         Assert.Equal({"Service Running", "No Errors", "USB Connected", "Power On", "CCM Available", "CCM Open",
                       "I/O Active"}, LabelTexts())
 
@@ -123,7 +126,6 @@ Public Class CcmNotifyTests
     Public Sub BalloonsTellOfArrayUsbAndErrorChanges()
 
         StartService("usb power ccm")
-        Assert.True(PumpUntil(Function() LabelTexts()(0) = "Service Running"))
 
         SetState("usb power", Function() mForm.CcmNotifyIcon.BalloonTipText = "Array is not detected")
         SetState("power", Function() mForm.CcmNotifyIcon.BalloonTipText = "USB is disconnected")
@@ -135,7 +137,6 @@ Public Class CcmNotifyTests
     Public Sub ServiceStoppedAndBack()
 
         StartService("usb power ccm")
-        Assert.True(PumpUntil(Function() LabelTexts()(0) = "Service Running"))
 
         ' After a steady reply, without the notification bit, killing the stand-in turns the
         ' panel to not running, the rest unknown
@@ -147,7 +148,6 @@ Public Class CcmNotifyTests
 
         ' The form reconnects by itself
         StartService("usb power ccm")
-        Assert.True(PumpUntil(Function() LabelTexts()(0) = "Service Running"))
 
     End Sub
 
