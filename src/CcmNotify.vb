@@ -142,7 +142,14 @@ Public Class CcmNotify
 			' Dropping the pipe makes the next tick reconnect from scratch.
 			CloseNotifyPipe()
 
-            If mService.Status <> ServiceControllerStatus.Running Then
+            ' A service that is not installed throws here, and counts as not running
+            Dim serviceStatus As ServiceControllerStatus = ServiceControllerStatus.Stopped
+            Try
+                serviceStatus = mService.Status
+            Catch exStatus As InvalidOperationException
+            End Try
+
+            If serviceStatus <> ServiceControllerStatus.Running Then
 
                 ' Only the service-present bit is cleared, and only if the service is not running.
                 ' The other bits keep their last read values. If the service is still running, the
@@ -456,6 +463,8 @@ Public Class CcmNotify
 
             If (ErrorsExist()) Then
                 CcmNotifyIcon.BalloonTipText = "CcmAccess service has encountered an error"
+            Else
+                CcmNotifyIcon.BalloonTipText = "CcmAccess service errors have cleared"
             End If
 
 			mbServiceError = ErrorsExist()
@@ -575,10 +584,10 @@ Public Class CcmNotify
         ' Update display
         If mdwStatus <> dwSavedStatus Then
 
-            ' Labels may be skipped when the notification bit is clear, unless the service has
-            ' gone, since that bit then holds its last read value. Balloons below are still
-            ' checked on every change.
-            UpdateStatusDisplay(Not ServicePresent())
+            ' Labels may be skipped when the notification bit is clear, but not when the service has
+            ' come or gone, which that bit does not tell of. Balloons below are still checked on
+            ' every change.
+            UpdateStatusDisplay(((mdwStatus Xor dwSavedStatus) And &H40000000UI) <> 0)
 
             ' Update notify tooltip balloon if data has changed
             ShowNotifyBalloonMessage()

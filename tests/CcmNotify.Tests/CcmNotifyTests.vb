@@ -83,6 +83,8 @@ Public Class CcmNotifyTests
     <Fact>
     Public Sub StartsWithoutServiceAndStaysAlive()
 
+        ' With no pid file the service is not installed at all
+        IO.File.Delete(IO.Path.Combine(IO.Path.GetTempPath(), "CcmService.pid"))
         PumpUntil(Function() False, 2)
 
         Assert.False(mForm.IsDisposed)
@@ -130,6 +132,7 @@ Public Class CcmNotifyTests
         SetState("usb power", Function() mForm.CcmNotifyIcon.BalloonTipText = "Array is not detected")
         SetState("power", Function() mForm.CcmNotifyIcon.BalloonTipText = "USB is disconnected")
         SetState("power error", Function() mForm.CcmNotifyIcon.BalloonTipText = "CcmAccess service has encountered an error")
+        SetState("power", Function() mForm.CcmNotifyIcon.BalloonTipText = "CcmAccess service errors have cleared")
 
     End Sub
 
