@@ -217,14 +217,14 @@ Public Class CcmNotify
 
     End Function
 
-    Private Function IoActive()
+    Private Function IoActive() As Boolean
 
         ' Check if I/O active bit is set in status data
         IoActive = ((mdwStatus And &H40UI) <> 0)
 
     End Function
 
-    Private Function InUse()
+    Private Function InUse() As Boolean
 
         ' Check if Ccm open bit is set in status data
         InUse = ((mdwStatus And &H20UI) <> 0)
